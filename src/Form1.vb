@@ -37,13 +37,7 @@ Public Class Form1
 
     Private Sub Test64bit_Click(sender As Object, e As EventArgs) Handles Test64bit.Click
         Try
-
-            Dim Rc As Integer
-
-            Rc = telmevia_inspect_64(ptr, Id, Key)
-
-            If Rc = TELMEVIA_OK Then
-
+            If telmevia_inspect_64(ptr, Id, Key) = TELMEVIA_OK Then
                 MsgBox(String.Format("Success! ID={0,0}, Key={1,0}", Id, Key), vbOKOnly, "Testing 64-bit")
             Else
                 MsgBox("Failed converting data", vbOKOnly, "Testing 64-bit")
